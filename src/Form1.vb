@@ -161,6 +161,8 @@ Public Class Form1
             End With
 
             Me.Panel1.Controls.Add(LB_Manual)
+            ' The emptied TableLayoutPanel1 would otherwise cover the usage text.
+            LB_Manual.BringToFront()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
