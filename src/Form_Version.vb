@@ -15,7 +15,12 @@ Public Class Form_Version
 #Disable Warning CA1416 ' プラットフォームの互換性を検証
             ' .NET 8 defaults UseShellExecute to False, which makes starting a URL throw instead
             ' of opening the browser.
-            System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo(url) With {.UseShellExecute = True})
+            ' Debian's Mono does not hand a URL on to xdg-open by itself, so it gets the URL directly.
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo("xdg-open", url) With {.UseShellExecute = True})
+            Else
+                System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo(url) With {.UseShellExecute = True})
+            End If
 #Enable Warning CA1416 ' プラットフォームの互換性を検証
         Catch ex As Exception
             MessageBox.Show(ex.Message)
