@@ -10,20 +10,31 @@ Public Class JobTests
     Shared ReadOnly Before As String = Sample.Substring(0, Sample.Length - 3)
 
     <Fact>
-    Sub Start_LoadsWithoutMessage_ShowsSampleAndUsageText()
-        Using f = Start()
-            Assert.Empty(Shown)
-            Dim tb = Find(Of TextBox)(f, "TB_Main")
-            Assert.Equal(Sample, tb.Text)
-            Assert.Equal(Sample.Length, tb.SelectionStart)
-            ' LBPCreate renames LB_Manual when it moves it into Panel1.
-            Dim manual = Find(Of Label)(f, "LabelProcessA")
-            Dim panel = Find(Of Panel)(f, "Panel1")
-            Assert.Same(panel, manual.Parent)
-            Assert.Equal(0, panel.Controls.GetChildIndex(manual))
-            Assert.Contains("検索", manual.Text)
-            Assert.Equal({"バージョン情報", "検索", "終了"}, {Text(f, "LLabel_Version"), Text(f, "BT_TextIVSSearch"), Text(f, "BT_End")})
+    Sub Start_OpensForm1WithTheSampleText_AndTheUsageTextOnTop()
+        ' What the main window shows once the program's own Main has opened it.
+        Dim seen As String() = Nothing
+        Dim look As New Timer With {.Interval = 200}
+        AddHandler look.Tick,
+            Sub()
+                ' A message box open during Load (closed by Run) is waited out.
+                Dim f = Application.OpenForms.OfType(Of Form1).FirstOrDefault()
+                If f Is Nothing OrElse Application.OpenForms.Count > 1 Then Return
+                look.Stop()
+                Dim tb = Find(Of TextBox)(f, "TB_Main")
+                ' LBPCreate renames LB_Manual when it moves it into Panel1.
+                Dim manual = Find(Of Label)(f, "LabelProcessA")
+                seen = {tb.Text, CStr(tb.SelectionStart), manual.Parent.Name, CStr(manual.Parent.Controls.GetChildIndex(manual)),
+                        CStr(manual.Text.Contains("検索")), Text(f, "LLabel_Version"), Text(f, "BT_TextIVSSearch"), Text(f, "BT_End")}
+                Application.ExitThread()
+            End Sub
+        look.Start()
+        Dim boxes As List(Of String)
+        Using Watch()
+            boxes = Run(Sub() GetType(Form1).Assembly.EntryPoint.Invoke(Nothing, {New String() {}}))
         End Using
+        look.Dispose()
+        Assert.Empty(boxes)
+        Assert.Equal({Sample, CStr(Sample.Length), "Panel1", "0", "True", "バージョン情報", "検索", "終了"}, seen)
     End Sub
 
     <Fact>

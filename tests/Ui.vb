@@ -10,38 +10,44 @@ Imports System.Reflection
 Module Ui
 
     ''' <summary>
-    ''' Creates and shows Form1 as the program does, and returns it; Shown holds the texts of the
-    ''' message boxes that came up meanwhile.
+    ''' Creates and shows Form1, with a Watch that lasts as long as the form.
     ''' </summary>
     Function Start() As Form1
-        Dim f As Form1 = Nothing
-        Shown = Run(Sub()
-                        f = New Form1()
-                        f.Show()
-                    End Sub)
+        Dim f As New Form1()
+        Dim closer = Watch()
+        AddHandler f.Disposed, Sub() closer.Dispose()
+        f.Show()
+        Application.DoEvents()
         Return f
     End Function
 
-    Friend Shown As List(Of String)
+    Private ReadOnly Boxes As New List(Of String)
 
     ''' <summary>
-    ''' Runs action while a timer closes every message box (they are modal) and returns their texts.
+    ''' Starts a timer that closes every message box (they are modal) and keeps its text, so that
+    ''' no test waits on one.
+    ''' </summary>
+    Function Watch() As Timer
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick,
+            Sub()
+                For Each box In Application.OpenForms.OfType(Of Form).Where(Function(o) o.GetType().Name = "MessageBoxForm").ToList()
+                    Boxes.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
+                    box.Close()
+                Next
+            End Sub
+        t.Start()
+        Return t
+    End Function
+
+    ''' <summary>
+    ''' Runs action and returns the texts of the message boxes that a Watch closed meanwhile.
     ''' </summary>
     Function Run(action As Action) As List(Of String)
-        Dim texts As New List(Of String)
-        Using t As New Timer With {.Interval = 50}
-            AddHandler t.Tick,
-                Sub()
-                    For Each box In Application.OpenForms.OfType(Of Form).Where(Function(o) o.GetType().Name = "MessageBoxForm").ToList()
-                        texts.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
-                        box.Close()
-                    Next
-                End Sub
-            t.Start()
-            action()
-            Application.DoEvents()
-        End Using
-        Return texts
+        Boxes.Clear()
+        action()
+        Application.DoEvents()
+        Return Boxes.ToList()
     End Function
 
     Function Find(Of T As Control)(f As Control, name As String) As T
