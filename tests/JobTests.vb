@@ -16,7 +16,7 @@ Public Class JobTests
         Dim look As New Timer With {.Interval = 200}
         AddHandler look.Tick,
             Sub()
-                ' A message box open during Load (closed by Run) is waited out.
+                ' A message box open during Load (closed by Watch) is waited out.
                 Dim f = Application.OpenForms.OfType(Of Form1).FirstOrDefault()
                 If f Is Nothing OrElse Application.OpenForms.Count > 1 Then Return
                 look.Stop()
