@@ -247,7 +247,8 @@ Public Class Form1
             For j As Integer = 0 To strSplit.Length - 1
 
                 ' Each record needs at least 13 fields or indexing throws, and the Try then stops
-                ' this table at that record. Field 6 is not read.
+                ' this table at that record; each loader's Catch drops the slots left unfilled, so
+                ' the rows before it stay searchable. Field 6 is not read.
                 Dim strArray() As String = strSplit(j).Split(",")
 
                 'MJ IDS
@@ -286,6 +287,8 @@ Public Class Form1
             Next
 
         Catch ex As Exception
+            ReDim Preserve arrayMJGJ(0 To index - 1)
+            ReDim Preserve arrayBushuKakuYomi(0 To index - 1)
             MessageBox.Show(ex.Message)
         End Try
 
@@ -338,6 +341,8 @@ Public Class Form1
             Next
 
         Catch ex As Exception
+            ReDim Preserve arrayMJGJ(0 To index - 1)
+            ReDim Preserve arrayBushuKakuYomi(0 To index - 1)
             MessageBox.Show(ex.Message)
         End Try
 
@@ -388,6 +393,8 @@ Public Class Form1
             Next
 
         Catch ex As Exception
+            ReDim Preserve arrayMJGJ(0 To index - 1)
+            ReDim Preserve arrayBushuKakuYomi(0 To index - 1)
             MessageBox.Show(ex.Message)
         End Try
 
@@ -438,6 +445,8 @@ Public Class Form1
             Next
 
         Catch ex As Exception
+            ReDim Preserve arrayMJGJ(0 To index - 1)
+            ReDim Preserve arrayBushuKakuYomi(0 To index - 1)
             MessageBox.Show(ex.Message)
         End Try
 
