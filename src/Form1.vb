@@ -564,6 +564,8 @@ Public Class Form1
             If strUnicode <> "" Then
                 'strUnicodeは「6C38」、「6C38_DB40DD00」など
                 UnicodeIVSSearch5(strUnicode)
+            Else
+                intSearchCount = 0
             End If
 
             TB_Count.Text = intSearchCount.ToString
@@ -589,10 +591,12 @@ Public Class Form1
 
             With (TB_Main)
                 Dim intSelectionStart As Integer = .SelectionStart
-                ' At position 0 there is no character before the caret; the function ends without
-                ' a return value.
+                ' At position 0 there is no character before the caret; the base code is cleared
+                ' so that no earlier search runs again, and the function ends without a return
+                ' value.
                 If intSelectionStart = 0 Then
                     MessageBox.Show("カーソルは文字の右側に置きます。", "カーソル位置")
+                    TB_BaseCode.Text = ""
                     .Focus()
                     Exit Try
                 End If
