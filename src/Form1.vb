@@ -1171,6 +1171,12 @@ Public Class Form1
             Me.Panel1.Controls.Clear()
             Me.Panel1.Controls.Add(TableLayoutPanel1)
 
+            ' The old labels and the fonts made for them are released, not only removed.
+            For k As Integer = TableLayoutPanel1.Controls.Count - 1 To 0 Step -1
+                Dim oldFont As Font = TableLayoutPanel1.Controls(k).Font
+                TableLayoutPanel1.Controls(k).Dispose()
+                oldFont.Dispose()
+            Next
             TableLayoutPanel1.Controls.Clear()
 
             Me.TableLayoutPanel1.SuspendLayout()
