@@ -224,6 +224,11 @@ Public Class Form1
             ''次、MJとGJ1組に分離（GJとMJ一つの動的配列に連結）
             GJSplit_N()
 
+            ' Every loader writes at index, so the rows 0 to index - 1 are filled; the slots after
+            ' them, left by a record that stopped a table, are dropped.
+            ReDim Preserve arrayMJGJ(0 To index - 1)
+            ReDim Preserve arrayBushuKakuYomi(0 To index - 1)
+
             Exit Sub
 
         Catch ex As Exception
@@ -247,8 +252,8 @@ Public Class Form1
             For j As Integer = 0 To strSplit.Length - 1
 
                 ' Each record needs at least 13 fields or indexing throws, and the Try then stops
-                ' this table at that record; each loader's Catch drops the slots left unfilled, so
-                ' the rows before it stay searchable. Field 6 is not read.
+                ' this table at that record; MJGJSplit_N drops the slots left unfilled, so the rows
+                ' before it stay searchable. Field 6 is not read.
                 Dim strArray() As String = strSplit(j).Split(",")
 
                 'MJ IDS
@@ -287,8 +292,6 @@ Public Class Form1
             Next
 
         Catch ex As Exception
-            ReDim Preserve arrayMJGJ(0 To index - 1)
-            ReDim Preserve arrayBushuKakuYomi(0 To index - 1)
             MessageBox.Show(ex.Message)
         End Try
 
@@ -341,8 +344,6 @@ Public Class Form1
             Next
 
         Catch ex As Exception
-            ReDim Preserve arrayMJGJ(0 To index - 1)
-            ReDim Preserve arrayBushuKakuYomi(0 To index - 1)
             MessageBox.Show(ex.Message)
         End Try
 
@@ -393,8 +394,6 @@ Public Class Form1
             Next
 
         Catch ex As Exception
-            ReDim Preserve arrayMJGJ(0 To index - 1)
-            ReDim Preserve arrayBushuKakuYomi(0 To index - 1)
             MessageBox.Show(ex.Message)
         End Try
 
@@ -445,8 +444,6 @@ Public Class Form1
             Next
 
         Catch ex As Exception
-            ReDim Preserve arrayMJGJ(0 To index - 1)
-            ReDim Preserve arrayBushuKakuYomi(0 To index - 1)
             MessageBox.Show(ex.Message)
         End Try
 
