@@ -449,7 +449,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub UnicodeIVSSearch5(ByVal strUnicode As String)
+    Private Sub UnicodeIVSSearch(ByVal strUnicode As String)
         Try
             intSearchCount = 0
 
@@ -560,7 +560,7 @@ Public Class Form1
 
             If strUnicode <> "" Then
                 'strUnicodeは「6C38」、「6C38_DB40DD00」など
-                UnicodeIVSSearch5(strUnicode)
+                UnicodeIVSSearch(strUnicode)
             Else
                 intSearchCount = 0
             End If
@@ -704,7 +704,7 @@ Public Class Form1
                 TB_Unicode.Text = strUnicode
                 TB_BaseCode.Text = strBaseCode
 
-                Dim strCharacter As String = UCSToString6(strUnicode)
+                Dim strCharacter As String = UCSToString(strUnicode)
 
                 ' Only a single BMP code is shorter than 5 digits; joined or supplementary codes
                 ' skip this check.
@@ -872,7 +872,7 @@ Public Class Form1
                 TB_Unicode.Text = strUnicode
                 TB_BaseCode.Text = strBaseCode
 
-                Dim strCharacter As String = UCSToString6(strUnicode)
+                Dim strCharacter As String = UCSToString(strUnicode)
 
                 If strUnicode.Length < 5 Then
                     Dim intCharCode As Integer = Convert.ToInt32(strUnicode, 16)
@@ -961,7 +961,7 @@ Public Class Form1
 
     End Function
 
-    Private Function UCSToString6(ByVal teUCS As String) As String
+    Private Function UCSToString(ByVal strUCS As String) As String
         Try
 
             ' Encoding.Unicode is little-endian, matching the byte order UnicodeByteData produces.
@@ -969,13 +969,13 @@ Public Class Form1
             Dim strX As String = ""
             ' Each "_"-separated part is one code point, so "845B_E0103" decodes to the base
             ' followed by its selector.
-            Dim str() As String = teUCS.Split(Convert.ToChar("_"))
+            Dim str() As String = strUCS.Split(Convert.ToChar("_"))
             For i As Integer = 0 To str.Length - 1
                 Dim barray As Byte() = UnicodeByteData(str(i))
                 strX = strX & enc.GetString(barray)
             Next
 
-            If teUCS = "" Then
+            If strUCS = "" Then
                 Dim barray As Byte() = UnicodeByteData("3013")
                 strX = enc.GetString(barray)
             End If
