@@ -1012,22 +1012,19 @@ Public Class Form1
 
 
                 Case 5
-                    Dim temp1 As Integer = Convert.ToInt32(&H10000)
-                    Dim temp2 As Integer = Convert.ToInt32(&H400)
+                    Dim intSupplementaryStart As Integer = &H10000
+                    Dim intSurrogateRange As Integer = &H400
 
                     ' Splits the code point into a high and low surrogate. Example: "20000" gives
                     ' 0x10000 / 0x400 = 64 and remainder 0, so D840 and DC00, stored as {40, D8,
                     ' 00, DC}.
-                    Dim temp1More As Integer = Convert.ToInt32(Math.Floor((intBase - temp1) / temp2))
-                    Dim temp2More As Integer = Convert.ToInt32((intBase - temp1) Mod temp2)
+                    Dim intHighOffset As Integer = Convert.ToInt32(Math.Floor((intBase - intSupplementaryStart) / intSurrogateRange))
+                    Dim intLowOffset As Integer = (intBase - intSupplementaryStart) Mod intSurrogateRange
 
-                    Dim str1 As String = Convert.ToString(temp1More + &HD800, 16).ToUpper
-                    Dim str2 As String = Convert.ToString(temp2More + &HDC00, 16).ToUpper
-
-                    Dim byte1 As Integer = CInt(CInt(temp1More + &HD800) \ CInt(256))
-                    Dim byte2 As Integer = CInt(CInt(temp1More + &HD800) Mod 256)
-                    Dim byte3 As Integer = CInt(CInt(temp2More + &HDC00) \ CInt(256))
-                    Dim byte4 As Integer = CInt(CInt(temp2More + &HDC00) Mod 256)
+                    Dim byte1 As Integer = (intHighOffset + &HD800) \ 256
+                    Dim byte2 As Integer = (intHighOffset + &HD800) Mod 256
+                    Dim byte3 As Integer = (intLowOffset + &HDC00) \ 256
+                    Dim byte4 As Integer = (intLowOffset + &HDC00) Mod 256
 
                     barray = {
                         Convert.ToByte(byte2), Convert.ToByte(byte1), Convert.ToByte(byte4), Convert.ToByte(byte3)
@@ -1035,19 +1032,16 @@ Public Class Form1
 
                 Case 6
 
-                    Dim temp1 As Integer = Convert.ToInt32(&H10000)
-                    Dim temp2 As Integer = Convert.ToInt32(&H400)
+                    Dim intSupplementaryStart As Integer = &H10000
+                    Dim intSurrogateRange As Integer = &H400
 
-                    Dim temp1More As Integer = Convert.ToInt32(Math.Floor((intBase - temp1) / temp2))
-                    Dim temp2More As Integer = Convert.ToInt32((intBase - temp1) Mod temp2)
+                    Dim intHighOffset As Integer = Convert.ToInt32(Math.Floor((intBase - intSupplementaryStart) / intSurrogateRange))
+                    Dim intLowOffset As Integer = (intBase - intSupplementaryStart) Mod intSurrogateRange
 
-                    Dim str1 As String = Convert.ToString(temp1More + &HD800, 16).ToUpper
-                    Dim str2 As String = Convert.ToString(temp2More + &HDC00, 16).ToUpper
-
-                    Dim byte1 As Integer = CInt(CInt(temp1More + &HD800) \ CInt(256))
-                    Dim byte2 As Integer = CInt(CInt(temp1More + &HD800) Mod 256)
-                    Dim byte3 As Integer = CInt(CInt(temp2More + &HDC00) \ CInt(256))
-                    Dim byte4 As Integer = CInt(CInt(temp2More + &HDC00) Mod 256)
+                    Dim byte1 As Integer = (intHighOffset + &HD800) \ 256
+                    Dim byte2 As Integer = (intHighOffset + &HD800) Mod 256
+                    Dim byte3 As Integer = (intLowOffset + &HDC00) \ 256
+                    Dim byte4 As Integer = (intLowOffset + &HDC00) Mod 256
 
                     barray = {
                         Convert.ToByte(byte2), Convert.ToByte(byte1), Convert.ToByte(byte4), Convert.ToByte(byte3)
