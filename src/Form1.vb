@@ -247,8 +247,6 @@ Public Class Form1
 
             ReDim arrayBushuKakuYomi(0 To strSplit.Length - 1)
 
-            Dim i As Integer = 0
-
             For j As Integer = 0 To strSplit.Length - 1
 
                 ' Each record needs at least 13 fields or indexing throws, and the Try then stops
@@ -287,7 +285,6 @@ Public Class Form1
                          "_" & strEigo & "_",
                          intKaku)
 
-                i = i + 1
                 index += 1
             Next
 
@@ -307,7 +304,6 @@ Public Class Form1
 
             ReDim Preserve arrayBushuKakuYomi(0 To UBound(arrayBushuKakuYomi) + 1 + strSplit.Length - 1)
 
-            Dim i As Integer = 0
             For j As Integer = 0 To strSplit.Length - 1
 
                 Dim strArray() As String = strSplit(j).Split(",")
@@ -339,7 +335,6 @@ Public Class Form1
                          "_" & strEigo & "_",
                          intKaku)
 
-                i = i + 1
                 index += 1
             Next
 
@@ -357,7 +352,6 @@ Public Class Form1
 
             ReDim Preserve arrayBushuKakuYomi(0 To UBound(arrayBushuKakuYomi) + 1 + strSplit.Length - 1)
 
-            Dim i As Integer = 0
             For j As Integer = 0 To strSplit.Length - 1
 
                 Dim strArray() As String = strSplit(j).Split(",")
@@ -389,7 +383,6 @@ Public Class Form1
                          "_" & strEigo & "_",
                          intKaku)
 
-                i = i + 1
                 index += 1
             Next
 
@@ -407,7 +400,6 @@ Public Class Form1
 
             ReDim Preserve arrayBushuKakuYomi(0 To UBound(arrayBushuKakuYomi) + 1 + strSplit.Length - 1)
 
-            Dim i As Integer = 0
             For j As Integer = 0 To strSplit.Length - 1
 
                 Dim strArray() As String = strSplit(j).Split(",")
@@ -439,7 +431,6 @@ Public Class Form1
                          "_" & strEigo & "_",
                          intKaku)
 
-                i = i + 1
                 index += 1
             Next
 
@@ -619,15 +610,8 @@ Public Class Form1
                 ' gives the replacement code FFFD. That value here means the last UTF-16 unit
                 ' before the caret is the low half of a pair.
                 If strEndPointBaseCode = "FFFD" Then
-                    .Select(intSelectionStart - 2, 1)
-                    Dim strSelect2 As String = .SelectedText
-                    Dim strBaseCode2 As String = ""
-                    strBaseCode2 = Text2CodeBytes(strSelect2, enc)
-
                     .Select(intSelectionStart - 2, 2)
                     Dim strSelect4 As String = .SelectedText
-                    Dim str4BaseCode As String = ""
-                    str4BaseCode = Text2CodeBytes(strSelect4, enc)
 
                     ' Selectors U+E0100 to U+E01EF are stored as the pair DB40 DD00 to DB40 DDEF,
                     ' so a pair whose hex starts with "DB40DD" is an ideographic variation
@@ -650,9 +634,6 @@ Public Class Form1
 
                             Dim strBaseCode4 = Text2CodeBytes(strX, enc)
 
-                            SPair2Unicode(strBaseCode4)
-
-                            '20250203
                             strBaseCode = SPair2Unicode(strBaseCode4)
                             strUnicode = strBaseCode & "_" & SPair2Unicode(strSPair)
                             intIndex = 4
@@ -664,7 +645,6 @@ Public Class Form1
                         End If
 
                     Else
-                        '20250156
                         strSPair = Text2CodeBytes(strSelect4, enc)
                         strUnicode = SPair2Unicode(strSPair)
                         strBaseCode = strUnicode
@@ -795,15 +775,8 @@ Public Class Form1
                 strEndPointBaseCode = Text2CodeBytes(strSelect, enc)
 
                 If strEndPointBaseCode = "FFFD" Then
-                    .Select(intSelectionStart - 2, 1)
-                    Dim strSelect2 As String = .SelectedText
-                    Dim strBaseCode2 As String = ""
-                    strBaseCode2 = Text2CodeBytes(strSelect2, enc)
-
                     .Select(intSelectionStart - 2, 2)
                     Dim strSelect4 As String = .SelectedText
-                    Dim str4BaseCode As String = ""
-                    str4BaseCode = Text2CodeBytes(strSelect4, enc)
 
                     If Text2CodeBytes(strSelect4, enc).IndexOf("DB40DD") = 0 Then
 
@@ -819,8 +792,6 @@ Public Class Form1
                             strX = .SelectedText
 
                             Dim strBaseCode4 = Text2CodeBytes(strX, enc)
-
-                            SPair2Unicode(strBaseCode4)
 
                             strBaseCode = SPair2Unicode(strBaseCode4)
                             strUnicode = strBaseCode & "_" & SPair2Unicode(strSPair)
@@ -1121,7 +1092,6 @@ Public Class Form1
             SelectionStart_Unicode()
 
             Dim strUnicode As String = TB_Unicode.Text
-            Dim strBaseCode As String = TB_BaseCode.Text
 
             Dim strIVSNumber As String = IVSToMJGJNumberSearch(strUnicode)
             TB_MJNumber.Text = strIVSNumber
