@@ -262,10 +262,10 @@ Public Class Form1
                         strArray(5))
 
                 'MJ 部首、画数、読み
-                Dim strYomi As String = "_" & strArray(7) & "_" & strArray(8) & "_" & strArray(9) & "_" & strArray(10) & "_"
+                Dim strBushu As String = "_" & strArray(7) & "_" & strArray(8) & "_" & strArray(9) & "_" & strArray(10) & "_"
                 ' "・" separators become "_", so every part ends up bounded by underscores like the
                 ' other fields.
-                Dim strEigo As String = strArray(12).Replace("・", "_")
+                Dim strYomi As String = strArray(12).Replace("・", "_")
                 Dim intKaku As Integer = 0
 
                 ' An empty stroke count is stored as "_0_" with intKaku 0; non-numeric text makes
@@ -280,9 +280,9 @@ Public Class Form1
                         strArray(1),
                         strArray(2),
                         strArray(3),
-                         strYomi,
+                         strBushu,
                          "_" & strArray(11) & "_",
-                         "_" & strEigo & "_",
+                         "_" & strYomi & "_",
                          intKaku)
 
                 index += 1
@@ -316,8 +316,8 @@ Public Class Form1
                         strArray(5))
 
                 'MJ 部首、画数、読み
-                Dim strYomi As String = "_" & strArray(7) & "_" & strArray(8) & "_" & strArray(9) & "_" & strArray(10) & "_"
-                Dim strEigo As String = strArray(12).Replace("・", "_")
+                Dim strBushu As String = "_" & strArray(7) & "_" & strArray(8) & "_" & strArray(9) & "_" & strArray(10) & "_"
+                Dim strYomi As String = strArray(12).Replace("・", "_")
                 Dim intKaku As Integer = 0
 
                 If strArray(11) = "" Then
@@ -330,9 +330,9 @@ Public Class Form1
                         strArray(1),
                         strArray(2),
                         strArray(3),
-                         strYomi,
+                         strBushu,
                          "_" & strArray(11) & "_",
-                         "_" & strEigo & "_",
+                         "_" & strYomi & "_",
                          intKaku)
 
                 index += 1
@@ -364,8 +364,8 @@ Public Class Form1
                         strArray(5))
 
                 'MJ 部首、画数、読み
-                Dim strYomi As String = "_" & strArray(7) & "_" & strArray(8) & "_" & strArray(9) & "_" & strArray(10) & "_"
-                Dim strEigo As String = strArray(12).Replace("・", "_")
+                Dim strBushu As String = "_" & strArray(7) & "_" & strArray(8) & "_" & strArray(9) & "_" & strArray(10) & "_"
+                Dim strYomi As String = strArray(12).Replace("・", "_")
                 Dim intKaku As Integer = 0
 
                 If strArray(11) = "" Then
@@ -378,9 +378,9 @@ Public Class Form1
                         strArray(1),
                         strArray(2),
                         strArray(3),
-                         strYomi,
+                         strBushu,
                          "_" & strArray(11) & "_",
-                         "_" & strEigo & "_",
+                         "_" & strYomi & "_",
                          intKaku)
 
                 index += 1
@@ -412,8 +412,8 @@ Public Class Form1
                         strArray(5))
 
                 'MJ 部首、画数、読み
-                Dim strYomi As String = "_" & strArray(7) & "_" & strArray(8) & "_" & strArray(9) & "_" & strArray(10) & "_"
-                Dim strEigo As String = strArray(12).Replace("・", "_")
+                Dim strBushu As String = "_" & strArray(7) & "_" & strArray(8) & "_" & strArray(9) & "_" & strArray(10) & "_"
+                Dim strYomi As String = strArray(12).Replace("・", "_")
                 Dim intKaku As Integer = 0
 
                 If strArray(11) = "" Then
@@ -426,9 +426,9 @@ Public Class Form1
                         strArray(1),
                         strArray(2),
                         strArray(3),
-                         strYomi,
+                         strBushu,
                          "_" & strArray(11) & "_",
-                         "_" & strEigo & "_",
+                         "_" & strYomi & "_",
                          intKaku)
 
                 index += 1
