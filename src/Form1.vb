@@ -489,7 +489,7 @@ Public Class Form1
                         Dim enc As Encoding = Encoding.Unicode
                         Dim barray() As Byte
                         Dim strSubX As String = ""
-                        Dim strSplit() As String = mjIVS(i).Split(Convert.ToChar("_"))
+                        Dim strSplit() As String = mjIVS(i).Split("_"c)
                         For j = 0 To strSplit.Length - 1
                             barray = UnicodeByteData(strSplit(j))
                             strSubX = strSubX & enc.GetString(barray)
@@ -517,7 +517,7 @@ Public Class Form1
         Try
             Dim enc As Encoding = Encoding.Unicode
 
-            Dim str() As String = strUCS.Split(Convert.ToChar(" "))
+            Dim str() As String = strUCS.Split(" "c)
             Dim strX As String = ""
 
             For i As Integer = 0 To str.Length - 1
@@ -940,7 +940,7 @@ Public Class Form1
             Dim strX As String = ""
             ' Each "_"-separated part is one code point, so "845B_E0103" decodes to the base
             ' followed by its selector.
-            Dim str() As String = strUCS.Split(Convert.ToChar("_"))
+            Dim str() As String = strUCS.Split("_"c)
             For i As Integer = 0 To str.Length - 1
                 Dim barray As Byte() = UnicodeByteData(str(i))
                 strX = strX & enc.GetString(barray)
