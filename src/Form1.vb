@@ -982,30 +982,13 @@ Public Class Form1
                     }
 
 
-                Case 5
+                Case 5, 6
                     Dim intSupplementaryStart As Integer = &H10000
                     Dim intSurrogateRange As Integer = &H400
 
                     ' Splits the code point into a high and low surrogate. Example: "20000" gives
                     ' 0x10000 / 0x400 = 64 and remainder 0, so D840 and DC00, stored as {40, D8,
                     ' 00, DC}.
-                    Dim intHighOffset As Integer = Convert.ToInt32(Math.Floor((intBase - intSupplementaryStart) / intSurrogateRange))
-                    Dim intLowOffset As Integer = (intBase - intSupplementaryStart) Mod intSurrogateRange
-
-                    Dim byte1 As Integer = (intHighOffset + &HD800) \ 256
-                    Dim byte2 As Integer = (intHighOffset + &HD800) Mod 256
-                    Dim byte3 As Integer = (intLowOffset + &HDC00) \ 256
-                    Dim byte4 As Integer = (intLowOffset + &HDC00) Mod 256
-
-                    barray = {
-                        Convert.ToByte(byte2), Convert.ToByte(byte1), Convert.ToByte(byte4), Convert.ToByte(byte3)
-                    }
-
-                Case 6
-
-                    Dim intSupplementaryStart As Integer = &H10000
-                    Dim intSurrogateRange As Integer = &H400
-
                     Dim intHighOffset As Integer = Convert.ToInt32(Math.Floor((intBase - intSupplementaryStart) / intSurrogateRange))
                     Dim intLowOffset As Integer = (intBase - intSupplementaryStart) Mod intSurrogateRange
 
